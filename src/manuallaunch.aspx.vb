@@ -3,6 +3,9 @@ Imports System.Web
 Partial Public Class remotesessionlauncher_manuallaunch
   Inherits System.Web.UI.Page
 
+  'Mono's System.Web has no Control.ValidateRequestMode: the compiled page's FrameworkInitialize sets it here instead
+  Protected Shadows Property ValidateRequestMode As System.Web.UI.ValidateRequestMode
+
   Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
     RadSearchBox1.DataSource = Passwordstate.Password.QueryPasswordsforRemoteSessionCredentials(Session("UserID"), "", Session("SiteID"))
@@ -205,7 +208,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
   Sub SetRemoteSessionLaunchParamaters(ByVal RemoteConnectionType As String, ByVal HostName As String, ByVal RemoteConnectionPortNumber As String, ByVal MyUserName As String, ByVal MyPassword As String, FileTransfer As Boolean)
 
     'get details the main window requires
-    Dim HostID As String = Session("HostID")
+    Dim HostID As String = Request.QueryString("HostID")
     Dim Title As String = Request.QueryString("Title")
 
     Dim MyLink_P1 As String = ""

@@ -11,6 +11,7 @@ Namespace ASP
 <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class remotesessionlauncher_manuallaunch_aspx
     Inherits Global.remotesessionlauncher_manuallaunch
+    Implements Global.System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
