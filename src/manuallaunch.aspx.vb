@@ -130,7 +130,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
     Dim link As String = ""
     Dim encodedLink As String = ""
 
-    If RemoteConnectionType = "RDP" AndAlso Not ConnectionUserName.ToString.Contains("\") Then
+    If RemoteConnectionType = "RDP" AndAlso Not ConnectionUserName.ToString.Contains("\") AndAlso Not ConnectionUserName.Contains("@") Then
       ConnectionUserName = HostName & "\" & ConnectionUserName
     End If
 
@@ -233,18 +233,18 @@ Partial Public Class remotesessionlauncher_manuallaunch
         RDPKeyboard = Session("SystemWideRDPKeyboard")
       End If
 
-      FileTransferValue = "{ ""gateway"": """ & Session("GatewayURL") & """, ""server"": """ & HostName & """, ""hosttitle"": """ & Title & """, ""port"": """ & RemoteConnectionPortNumber & """, ""user"": """ & MyUserName & """, ""pwd"": """ & MyPassword & """, ""keyboard"": """ & RDPKeyboard & """, ""mapClipboard"": ""on"", ""mapDisk"": ""on"", ""sessionRecord"": """ & RecordSessions & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
+      FileTransferValue = "{ ""gateway"": """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""port"": """ & HttpUtility.JavaScriptStringEncode(RemoteConnectionPortNumber) & """, ""user"": """ & MyUserName & """, ""pwd"": """ & MyPassword & """, ""keyboard"": """ & RDPKeyboard & """, ""mapClipboard"": ""on"", ""mapDisk"": ""on"", ""sessionRecord"": """ & RecordSessions & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
     End If
 
     If RemoteConnectionType = "SSH" Then
 
       Dim ssh_connect_string As String = ""
       MyUserName = MyUserName.Replace("\", "\\")
+      MyPassword = System.Web.HttpUtility.UrlEncode(MyPassword)
       MyPassword = MyPassword.Replace("\", "\\")
       MyPassword = MyPassword.Replace("""", "\""") 'escape double quotes for the JSON string
-      MyPassword = System.Web.HttpUtility.UrlEncode(MyPassword)
-      ssh_connect_string = "server=" & HostName & "&port=" & RemoteConnectionPortNumber & "&user=" & MyUserName & "&pwd=" & MyPassword & "&fontSize=13&terminalType=xterm&mapClipboard=on&mapDisk=on&sessionRecord=" & RecordSessions
-      FileTransferValue = "{ ""gateway"":   """ & Session("GatewayURL") & """, ""server"": """ & HostName & """, ""hosttitle"": """ & Title & """, ""sshconnectionstring"": """ & ssh_connect_string & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
+      ssh_connect_string = "server=" & HttpUtility.UrlEncode(HostName) & "&port=" & HttpUtility.UrlEncode(RemoteConnectionPortNumber) & "&user=" & MyUserName & "&pwd=" & MyPassword & "&fontSize=13&terminalType=xterm&mapClipboard=on&mapDisk=on&sessionRecord=" & RecordSessions
+      FileTransferValue = "{ ""gateway"":   """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""sshconnectionstring"": """ & ssh_connect_string & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
     End If
 
     Dim AuditDetails As String = ""

@@ -25,6 +25,11 @@ Public Class JobTests
     Return script.Groups(1).Value
   End Function
 
+  ' The browser gateway's JSON that the page left in the session, decrypted.
+  Private Function Gateway(ByVal browser As InProcessBrowser) As Dictionary(Of String, String)
+    Return New Script.Serialization.JavaScriptSerializer().Deserialize(Of Dictionary(Of String, String))(Site.Decrypt(browser.Session("WRSL_P2")))
+  End Function
+
   <Fact>
   Public Sub OpenShowsTheHostTheUsersCredentialsItsKeyAndTheSiteStyling()
     Site.Execute("INSERT INTO PasswordLists (PasswordListID, SiteID, TreePath) VALUES (10, 1, '\Job1\Allowed'), (11, 1, '\Job1\Forbidden');" &
@@ -113,6 +118,13 @@ Public Class JobTests
       Assert.Equal(type, recording("RemoteConnectionType"))
       Assert.Contains("connection to Host 'HOST" & hostID & "'", LastAudit(hostID))
     Next
+    ' The gateway's JSON, which only the session holds, keeps the quotes of a title and, in SSH's connection string, the backslash and quote of a password.
+    Dim rdp As New InProcessBrowser(Query(83, "RDP").Replace("Title=", "Title=Web+%22One%22") & "&BrowserBased=True")
+    rdp.Launch("UserName", "bob", "Password", "pw8")
+    Assert.Equal("Web ""One""", Gateway(rdp)("hosttitle"))
+    Dim ssh As New InProcessBrowser(Query(84, "SSH") & "&BrowserBased=True")
+    ssh.Launch("UserName", "bob", "Password", "p\w""8")
+    Assert.Equal("p\w""8", HttpUtility.ParseQueryString(Gateway(ssh)("sshconnectionstring"))("pwd"))
   End Sub
 
   <Fact>

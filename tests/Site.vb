@@ -81,7 +81,11 @@ Public Class Site
 
   ' The launch link stored under the key of a psrsl:// link, decrypted with web.config's AES key.
   Public Function StoredLink(ByVal key As String) As String
-    Dim bytes As Byte() = FromHex(Value("SELECT Link FROM RSLTempData WHERE RSLKey = @Key", "@Key", key))
+    Return Decrypt(Value("SELECT Link FROM RSLTempData WHERE RSLKey = @Key", "@Key", key))
+  End Function
+
+  Public Function Decrypt(ByVal hex As String) As String
+    Dim bytes As Byte() = FromHex(hex)
     Using aes As Aes = Aes.Create()
       aes.Key = Convert.FromBase64String(XDocument.Load(Path.Combine(Root, "web.config")).<configuration>.<appSettings>.<add>.First(Function(a) a.@key = "AESKey").@value)
       aes.IV = bytes.Take(16).ToArray()
@@ -115,6 +119,9 @@ Public Class Browser
     Page = Client.GetStringAsync(URL).Result
   End Sub
 
+  Protected Sub New()
+  End Sub
+
   ' Posts the page's hidden fields with __EVENTTARGET=LaunchButton and the fields given as name and value pairs.
   Public Function Launch(ByVal ParamArray fields() As String) As String
     Dim form As New Dictionary(Of String, String) From {{"__EVENTTARGET", "LaunchButton"}}
@@ -124,8 +131,71 @@ Public Class Browser
     For i As Integer = 0 To fields.Length - 2 Step 2
       form(fields(i)) = fields(i + 1)
     Next
-    Page = Client.PostAsync(URL, New FormUrlEncodedContent(form)).Result.Content.ReadAsStringAsync().Result
+    Page = Post(form)
     Return Page
   End Function
+
+  Protected Overridable Function Post(ByVal form As Dictionary(Of String, String)) As String
+    Return Client.PostAsync(URL, New FormUrlEncodedContent(form)).Result.Content.ReadAsStringAsync().Result
+  End Function
+
+End Class
+
+' Runs the page's handler in this process, with a session signed in as web.config's SignIn settings sign it in,
+' so that a test can read what the page leaves in the session.
+Public Class InProcessBrowser
+  Inherits Browser
+
+  Public ReadOnly Session As New SessionState.SessionStateItemCollection()
+  Private ReadOnly Query As String
+
+  Public Sub New(ByVal query As String)
+    Me.Query = query
+    For Each key As String In Configuration.ConfigurationManager.AppSettings.AllKeys.Where(Function(k) k.StartsWith("SignIn."))
+      Session(key.Substring("SignIn.".Length)) = Configuration.ConfigurationManager.AppSettings(key)
+    Next
+    Page = Run(Nothing)
+  End Sub
+
+  Protected Overrides Function Post(ByVal form As Dictionary(Of String, String)) As String
+    Return Run(String.Join("&", form.Select(Function(field) field.Key & "=" & HttpUtility.UrlEncode(field.Value))))
+  End Function
+
+  Private Function Run(ByVal form As String) As String
+    Dim output As New StringWriter()
+    HttpContext.Current = New HttpContext(New Request(Query, form, output))
+    SessionState.SessionStateUtility.AddHttpSessionStateToContext(HttpContext.Current, New SessionState.HttpSessionStateContainer("in-process", Session,
+      New HttpStaticObjectsCollection(), 20, True, HttpCookieMode.UseCookies, SessionState.SessionStateMode.InProc, False))
+    CType(New ASP.remotesessionlauncher_manuallaunch_aspx(), IHttpHandler).ProcessRequest(HttpContext.Current)
+    HttpContext.Current.Response.Flush()
+    Return output.ToString()
+  End Function
+
+  ' A GET of the page, or a POST of the form when there is one.
+  Private Class Request
+    Inherits Hosting.SimpleWorkerRequest
+
+    Private ReadOnly Form As Byte()
+
+    Public Sub New(ByVal query As String, ByVal form As String, ByVal output As TextWriter)
+      MyBase.New("remotesessionlauncher/manuallaunch.aspx", query, output)
+      If form IsNot Nothing Then Me.Form = Encoding.UTF8.GetBytes(form)
+    End Sub
+
+    Public Overrides Function GetHttpVerbName() As String
+      Return If(Form Is Nothing, "GET", "POST")
+    End Function
+
+    Public Overrides Function GetPreloadedEntityBody() As Byte()
+      Return Form
+    End Function
+
+    Public Overrides Function GetKnownRequestHeader(ByVal index As Integer) As String
+      If Form IsNot Nothing AndAlso index = HeaderContentType Then Return "application/x-www-form-urlencoded"
+      If Form IsNot Nothing AndAlso index = HeaderContentLength Then Return Form.Length.ToString()
+      Return MyBase.GetKnownRequestHeader(index)
+    End Function
+
+  End Class
 
 End Class
