@@ -1,4 +1,4 @@
-' One test a job of the page, through HTTP as a browser uses it.
+' One test a job of the page, through HTTP as a browser uses it, and in this process for what only the session holds.
 <Collection("Site")>
 Public Class JobTests
 
