@@ -41,7 +41,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
     QueryIfPasswordCheckedOut = True
 
-    Dim SelectedPasswordID As String = PasswordID.Text.ToString
+    Dim SelectedPasswordID As String = PasswordID.Text
     CredentialsCheckedOutAlert.Visible = False
 
     LaunchButton.ToolTip = ""
@@ -74,7 +74,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
   Protected Sub LaunchButton_Click(sender As Object, e As EventArgs) Handles LaunchButton.Click
 
-    Dim SelectedPasswordID As String = PasswordID.Text.ToString
+    Dim SelectedPasswordID As String = PasswordID.Text
 
     If (SelectedPasswordID = "0" Or SelectedPasswordID = "") And (UserName.Text = "" Or Password.Text = "") Then 'If no selection/manual credentials have been selected/supplied
       RadAjaxManager1.Alert("Please specify the account you would like to authenticate with.")
@@ -84,7 +84,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
       Exit Sub
     End If
 
-    Dim SelectedPasswordListID As String = PasswordListID.Text.ToString
+    Dim SelectedPasswordListID As String = PasswordListID.Text
 
     If Not SelectedPasswordListID = "" Then
 
@@ -108,7 +108,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
   Sub LaunchRemoteSession()
 
     Dim CanLaunchConnection As Boolean = True
-    Dim SelectedPasswordID As String = PasswordID.Text.ToString
+    Dim SelectedPasswordID As String = PasswordID.Text
     Dim ConnectionPassword As String = ""
     Dim AccountType As String = ""
     Dim Private_Key As String = ""
@@ -130,20 +130,18 @@ Partial Public Class remotesessionlauncher_manuallaunch
     Dim link As String = ""
     Dim encodedLink As String = ""
 
-    If RemoteConnectionType = "RDP" AndAlso Not ConnectionUserName.ToString.Contains("\") AndAlso Not ConnectionUserName.Contains("@") Then
+    If RemoteConnectionType = "RDP" AndAlso Not ConnectionUserName.Contains("\") AndAlso Not ConnectionUserName.Contains("@") Then
       ConnectionUserName = HostName & "\" & ConnectionUserName
     End If
 
     If SelectedPasswordID = "0" Or SelectedPasswordID = "" Then 'If user has chosen to manually authenticate
       ConnectionPassword = Me.Password.Text
-      link = RemoteConnectionType.ToString.ToLower & "~" & HostName & "~" & RemoteConnectionPortNumber & "~" & RemoteConnectionParameters & "~~~" & ConnectionUserName & "~~" & Me.Password.Text & "~"
+      link = RemoteConnectionType.ToLower & "~" & HostName & "~" & RemoteConnectionPortNumber & "~" & RemoteConnectionParameters & "~~~" & ConnectionUserName & "~~" & Me.Password.Text & "~"
     Else
       CanLaunchConnection = QueryIfPasswordCheckedOut()
 
-      Dim SelectedPasswordListID As String = PasswordListID.Text.ToString
-      Dim Passwords As New DataTable
-
-      Passwords = Passwordstate.Password.QueryPassword(SelectedPasswordListID, SelectedPasswordID)
+      Dim SelectedPasswordListID As String = PasswordListID.Text
+      Dim Passwords As DataTable = Passwordstate.Password.QueryPassword(SelectedPasswordListID, SelectedPasswordID)
 
       For Each dr As DataRow In Passwords.Rows
         ConnectionPassword = dr("Password").ToString
@@ -152,14 +150,14 @@ Partial Public Class remotesessionlauncher_manuallaunch
         Private_Key = dr("PrivateKey").ToString
         MyPasswordPrivateID = dr("PasswordID").ToString
         If Private_Key = "" Then MyPasswordPrivateID = ""
-        If RemoteConnectionType = "RDP" AndAlso Not dr("ADDomainNetBIOS").ToString = "" AndAlso (Not ConnectionUserName.Contains("@") And Not ConnectionUserName.ToString.Contains("\")) Then
+        If RemoteConnectionType = "RDP" AndAlso Not dr("ADDomainNetBIOS").ToString = "" AndAlso (Not ConnectionUserName.Contains("@") And Not ConnectionUserName.Contains("\")) Then
           ConnectionUserName = dr("ADDomainNetBIOS").ToString & "\" & ConnectionUserName
         End If
       Next
 
       Passwords.Dispose()
 
-      link = RemoteConnectionType.ToString.ToLower & "~" & HostName & "~" & RemoteConnectionPortNumber & "~" & RemoteConnectionParameters & "~" & AccountType & "~" & MyPasswordPrivateID & "~" & ConnectionUserName & "~" & Private_Key & "~" & ConnectionPassword
+      link = RemoteConnectionType.ToLower & "~" & HostName & "~" & RemoteConnectionPortNumber & "~" & RemoteConnectionParameters & "~" & AccountType & "~" & MyPasswordPrivateID & "~" & ConnectionUserName & "~" & Private_Key & "~" & ConnectionPassword
 
       If Session("RequiresCheckOut") = "True" Then
         If Session("CheckOutUserID") = "" Then
@@ -175,8 +173,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
         SetRemoteSessionLaunchParamaters(RemoteConnectionType, HostName, RemoteConnectionPortNumber, ConnectionUserName, ConnectionPassword, FileTransfer)
 
-        Dim var As String = "Close_WebWindow();"
-        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", var.ToString(), True)
+        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", "Close_WebWindow();", True)
         Exit Sub
 
       Else
@@ -199,7 +196,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
         Passwordstate.Audit.AddHostAuditing("Remote Session Connection", AuditDetails, 0, 0, HostID)
 
-        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", var.ToString(), True)
+        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", var, True)
 
       End If
     End If
