@@ -183,7 +183,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
         Dim encodedBaseURL As String = Passwordstate.Common.GetEncodedBaseURL()
         encodedLink = "psrsl://" & encodedParams & ":" & encodedBaseURL
 
-        Dim var As String = "openConnection('" & HttpUtility.JavaScriptStringEncode(encodedLink) & "','" & HttpUtility.JavaScriptStringEncode(width) & "','" & HttpUtility.JavaScriptStringEncode(height) & "','" & HttpUtility.JavaScriptStringEncode(top) & "','" & HttpUtility.JavaScriptStringEncode(left) & "');"
+        Dim Script As String = "openConnection('" & HttpUtility.JavaScriptStringEncode(encodedLink) & "','" & HttpUtility.JavaScriptStringEncode(width) & "','" & HttpUtility.JavaScriptStringEncode(height) & "','" & HttpUtility.JavaScriptStringEncode(top) & "','" & HttpUtility.JavaScriptStringEncode(left) & "');"
 
         Dim AuditDetails As String = ""
         If Not Title = "" Then
@@ -196,7 +196,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
         Passwordstate.Audit.AddHostAuditing("Remote Session Connection", AuditDetails, 0, 0, HostID)
 
-        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", var, True)
+        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", Script, True)
 
       End If
     End If
@@ -211,7 +211,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
     Dim MyLink_P1 As String = ""
     Dim MyLink_P2 As String = ""
 
-    Dim FileTransferValue As String = ""
+    Dim GatewayJSON As String = ""
     Dim RecordSessions As String = "0"
 
     Passwordstate.SystemSetting.QueryGatewayURL(System.Web.HttpContext.Current.Session("SiteID"))
@@ -230,7 +230,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
         RDPKeyboard = Session("SystemWideRDPKeyboard")
       End If
 
-      FileTransferValue = "{ ""gateway"": """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""port"": """ & HttpUtility.JavaScriptStringEncode(RemoteConnectionPortNumber) & """, ""user"": """ & MyUserName & """, ""pwd"": """ & MyPassword & """, ""keyboard"": """ & RDPKeyboard & """, ""mapClipboard"": ""on"", ""mapDisk"": ""on"", ""sessionRecord"": """ & RecordSessions & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
+      GatewayJSON = "{ ""gateway"": """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""port"": """ & HttpUtility.JavaScriptStringEncode(RemoteConnectionPortNumber) & """, ""user"": """ & MyUserName & """, ""pwd"": """ & MyPassword & """, ""keyboard"": """ & RDPKeyboard & """, ""mapClipboard"": ""on"", ""mapDisk"": ""on"", ""sessionRecord"": """ & RecordSessions & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
     End If
 
     If RemoteConnectionType = "SSH" Then
@@ -241,7 +241,7 @@ Partial Public Class remotesessionlauncher_manuallaunch
       MyPassword = MyPassword.Replace("\", "\\")
       MyPassword = MyPassword.Replace("""", "\""") 'escape double quotes for the JSON string
       ssh_connect_string = "server=" & HttpUtility.UrlEncode(HostName) & "&port=" & HttpUtility.UrlEncode(RemoteConnectionPortNumber) & "&user=" & MyUserName & "&pwd=" & MyPassword & "&fontSize=13&terminalType=xterm&mapClipboard=on&mapDisk=on&sessionRecord=" & RecordSessions
-      FileTransferValue = "{ ""gateway"":   """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""sshconnectionstring"": """ & ssh_connect_string & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
+      GatewayJSON = "{ ""gateway"":   """ & Session("GatewayURL") & """, ""server"": """ & HttpUtility.JavaScriptStringEncode(HostName) & """, ""hosttitle"": """ & HttpUtility.JavaScriptStringEncode(Title) & """, ""sshconnectionstring"": """ & ssh_connect_string & """, ""passwordstateURL"": """ & Passwordstate.Common.GetSiteBaseURL() & """ }"
     End If
 
     Dim AuditDetails As String = ""
@@ -260,11 +260,11 @@ Partial Public Class remotesessionlauncher_manuallaunch
 
     Dim CurrentDateTime As String = Passwordstate.Common.GetCurrentDateTime().ToString()
 
-    Dim MyPassword1 As Byte() = Passwordstate.Crypto.AES_Encrypt(CurrentDateTime)
-    Dim MyPassword2 As Byte() = Passwordstate.Crypto.AES_Encrypt(FileTransferValue)
+    Dim EncryptedDateTime As Byte() = Passwordstate.Crypto.AES_Encrypt(CurrentDateTime)
+    Dim EncryptedGatewayJSON As Byte() = Passwordstate.Crypto.AES_Encrypt(GatewayJSON)
 
-    MyLink_P1 = Passwordstate.Crypto.ToHexString(MyPassword1)
-    MyLink_P2 = Passwordstate.Crypto.ToHexString(MyPassword2)
+    MyLink_P1 = Passwordstate.Crypto.ToHexString(EncryptedDateTime)
+    MyLink_P2 = Passwordstate.Crypto.ToHexString(EncryptedGatewayJSON)
 
     Session.Timeout = 1440
 
